@@ -22,6 +22,22 @@ Partial Public Class Saving_Timelapse
     End Sub
 
     ''' <summary>
+    ''' The frames of a folder, N.jpg, in frame-number order: 2.jpg comes before 10.jpg.
+    ''' </summary>
+    Public Shared Function GetFrames(ByVal folder As String) As List(Of String)
+        Return Directory.GetFiles(folder, "*.jpg").OrderBy(Function(f) Val(Path.GetFileNameWithoutExtension(f))).ToList()
+    End Function
+
+    Private Sub Saving_Timelapse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        files = GetFrames(proj)
+        ' videores is written as WIDTHxHEIGHT, for example 1920x1080.
+        Dim res() As String = videores.Split("x"c)
+        siz = New Size(Integer.Parse(res(0)), Integer.Parse(res(1)))
+        videofile.Open(video, siz.Width, siz.Height, 25)
+        Timer1.Start()
+    End Sub
+
+    ''' <summary>
     ''' The stream stays open because the bitmap reads from it; the file itself is closed, so it
     ''' stays unlocked.
     ''' </summary>
@@ -38,6 +54,7 @@ Partial Public Class Saving_Timelapse
         ' Stops one tick after the last file; an empty list finishes on the first tick.
         If frame > files.Count - 1 Then 'All timer jobs are done
             Timer1.Stop()
+            videofile.Close()
             MsgBox("Done")
             Me.Close()
             Exit Sub
