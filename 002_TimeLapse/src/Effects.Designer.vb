@@ -109,6 +109,7 @@ Partial Class Effects
         '
         'BackgroundWorker1
         '
+        Me.BackgroundWorker1.WorkerReportsProgress = True
         '
         'StatusStrip1
         '

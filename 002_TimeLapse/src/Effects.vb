@@ -7,7 +7,7 @@ Public Class Effects
 
     Public projectpath As String
     Dim frames As Integer
-    WithEvents filer As InputString
+    WithEvents filer As New InputString
 
     Dim portableTLProjectFolders As String = My.Computer.FileSystem.CombinePath(My.Application.Info.DirectoryPath, "Timelapse_Projects")
     Function getPortable() As Boolean
@@ -50,79 +50,53 @@ Public Class Effects
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' An index of -1, nothing chosen, matches no case and leaves the picture as it is.
-        Select Case ComboBox1.SelectedIndex
-            Case 0
-                ' Value is a Decimal; with no decimal places, frame 3 gives "3.jpg".
-                PictureBox1.BackgroundImage = New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg"))
-            Case 1
-                Dim cerg As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg.getGrayedImage
-            Case 2
-                Dim cerg2 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg2.getNegativeImage
-            Case 3
-                Dim cerg3 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg3.getNegativeGrayedImage
-            Case 4
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getSepiaImage
-            Case 5
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getRedImage
-            Case 6
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getGreenImage
-            Case 7
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getBlueImage
-            ' These items pass their own text, such as "RBG", to GetImage.
-            Case 8 To 28
-                Dim cerg4 As New ColorChangedImage(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.GetImage(ComboBox1.SelectedItem)
-        End Select
+        ' An index of -1, nothing chosen, leaves the picture as it is.
+        If ComboBox1.SelectedIndex <> -1 Then
+            PictureBox1.BackgroundImage = GetEffectImage(NumericUpDown1.Value, ComboBox1.SelectedIndex, ComboBox1.SelectedItem)
+        End If
+    End Sub
+
+    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
+        If ComboBox1.SelectedIndex <> -1 Then
+            PictureBox1.BackgroundImage = GetEffectImage(NumericUpDown1.Value, ComboBox1.SelectedIndex, ComboBox1.SelectedItem)
+        End If
     End Sub
 
     ''' <summary>
-    ''' Same mapping as the effect list handler; change both together.
+    ''' Frame number frame of projectpath with the effect at index effect of the effect list, whose
+    ''' text is item; the effect list handler, the frame handler and the save all use it. None, or
+    ''' an index of -1, gives the frame as it is.
     ''' </summary>
-    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
-        Select Case ComboBox1.SelectedIndex
-            Case 0
-                PictureBox1.BackgroundImage = New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg"))
+    Function GetEffectImage(ByVal frame As Integer, ByVal effect As Integer, ByVal item As String) As Bitmap
+        ' Frame 3 gives "3.jpg".
+        Dim img As New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, frame & ".jpg"))
+        Select Case effect
             Case 1
-                Dim cerg As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg.getGrayedImage
+                Return New ImageEffects(img).getGrayedImage
             Case 2
-                Dim cerg2 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg2.getNegativeImage
+                Return New ImageEffects(img).getNegativeImage
             Case 3
-                Dim cerg3 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg3.getNegativeGrayedImage
+                Return New ImageEffects(img).getNegativeGrayedImage
             Case 4
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getSepiaImage
+                Return New ImageEffects(img).getSepiaImage
             Case 5
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getRedImage
+                Return New ImageEffects(img).getRedImage
             Case 6
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getGreenImage
+                Return New ImageEffects(img).getGreenImage
             Case 7
-                Dim cerg4 As New ImageEffects(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.getBlueImage
+                Return New ImageEffects(img).getBlueImage
+            ' These items pass their own text, such as "RBG", to GetImage.
             Case 8 To 28
-                Dim cerg4 As New ColorChangedImage(New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, NumericUpDown1.Value & ".jpg")))
-                PictureBox1.BackgroundImage = cerg4.GetImage(ComboBox1.SelectedItem)
-
+                Return New ColorChangedImage(img).GetImage(item)
         End Select
-    End Sub
+        Return img
+    End Function
 
     Private Sub SaveFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
         ' Runs only when the user confirms a name; cancelling starts nothing.
         outpath = SaveFileDialog1.FileName
         ' RunWorkerAsync throws if a previous save is still running.
-        BackgroundWorker1.RunWorkerAsync()
+        BackgroundWorker1.RunWorkerAsync({ComboBox1.SelectedIndex, ComboBox1.SelectedItem})
 
 
     End Sub
@@ -131,10 +105,28 @@ Public Class Effects
         ' The typed name gets the .tl6 extension and goes under Timelapse_Projects beside the
         ' executable.
         outpath = My.Computer.FileSystem.CombinePath(portableTLProjectFolders, value & ".tl6")
-        BackgroundWorker1.RunWorkerAsync()
+        BackgroundWorker1.RunWorkerAsync({ComboBox1.SelectedIndex, ComboBox1.SelectedItem})
 
 
     End Sub
 
-    
+    ''' <summary>
+    ''' Writes the project file outpath and, beside it, the folder of the same name less the
+    ''' extension, holding frames 0 to frames with the effect chosen when Save was confirmed; the
+    ''' argument holds that effect's index and text. The folder's parents, such as
+    ''' Timelapse_Projects, are made where they are missing.
+    ''' </summary>
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        Dim folder As String = IO.Path.ChangeExtension(outpath, Nothing)
+        My.Computer.FileSystem.CreateDirectory(folder)
+        My.Computer.FileSystem.WriteAllText(outpath, folder, False)
+        For i As Integer = 0 To frames
+            GetEffectImage(i, e.Argument(0), e.Argument(1)).Save(My.Computer.FileSystem.CombinePath(folder, i & ".jpg"), Imaging.ImageFormat.Jpeg)
+            BackgroundWorker1.ReportProgress(i)
+        Next
+    End Sub
+
+    Private Sub BackgroundWorker1_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
+        ToolStripProgressBar1.Value = e.ProgressPercentage
+    End Sub
 End Class
