@@ -30,7 +30,8 @@ Public Class Text_Field
 
         ' The image is named after the count of files already in TextDocs, e.g. three existing
         ' files give 3.jpg.
-        Dim filein As String = proj + "\TextDocs\" + My.Computer.FileSystem.GetFiles(proj + "\TextDocs").Count().ToString + ".jpg"
+        ' Built with Path.Combine, since GDI+ on Mono takes backslashes as part of the file name.
+        Dim filein As String = Path.Combine(proj, "TextDocs", My.Computer.FileSystem.GetFiles(proj + "\TextDocs").Count().ToString + ".jpg")
         image1.Save(filein, Imaging.ImageFormat.Jpeg)
 
         ' The range is inclusive, so the default 70 writes 71 frame references.
