@@ -49,14 +49,8 @@ Public Class Effects
         ToolStripProgressBar1.Maximum = frames
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged, NumericUpDown1.ValueChanged
         ' An index of -1, nothing chosen, leaves the picture as it is.
-        If ComboBox1.SelectedIndex <> -1 Then
-            PictureBox1.BackgroundImage = GetEffectImage(NumericUpDown1.Value, ComboBox1.SelectedIndex, ComboBox1.SelectedItem)
-        End If
-    End Sub
-
-    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
         If ComboBox1.SelectedIndex <> -1 Then
             PictureBox1.BackgroundImage = GetEffectImage(NumericUpDown1.Value, ComboBox1.SelectedIndex, ComboBox1.SelectedItem)
         End If
@@ -64,7 +58,7 @@ Public Class Effects
 
     ''' <summary>
     ''' Frame number frame of projectpath with the effect at index effect of the effect list, whose
-    ''' text is item; the effect list handler, the frame handler and the save all use it. None, or
+    ''' text is item; the preview handler and the save both use it. None, or
     ''' an index of -1, gives the frame as it is.
     ''' </summary>
     Function GetEffectImage(ByVal frame As Integer, ByVal effect As Integer, ByVal item As String) As Bitmap
