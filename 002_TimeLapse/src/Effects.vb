@@ -52,7 +52,9 @@ Public Class Effects
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged, NumericUpDown1.ValueChanged
         ' An index of -1, nothing chosen, leaves the picture as it is.
         If ComboBox1.SelectedIndex <> -1 Then
+            Dim old As Image = PictureBox1.BackgroundImage
             PictureBox1.BackgroundImage = GetEffectImage(NumericUpDown1.Value, ComboBox1.SelectedIndex, ComboBox1.SelectedItem)
+            If old IsNot Nothing Then old.Dispose()
         End If
     End Sub
 
@@ -64,25 +66,30 @@ Public Class Effects
     Function GetEffectImage(ByVal frame As Integer, ByVal effect As Integer, ByVal item As String) As Bitmap
         ' Frame 3 gives "3.jpg".
         Dim img As New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, frame & ".jpg"))
-        Select Case effect
-            Case 1
-                Return New ImageEffects(img).getGrayedImage
-            Case 2
-                Return New ImageEffects(img).getNegativeImage
-            Case 3
-                Return New ImageEffects(img).getNegativeGrayedImage
-            Case 4
-                Return New ImageEffects(img).getSepiaImage
-            Case 5
-                Return New ImageEffects(img).getRedImage
-            Case 6
-                Return New ImageEffects(img).getGreenImage
-            Case 7
-                Return New ImageEffects(img).getBlueImage
-            ' These items pass their own text, such as "RBG", to GetImage.
-            Case 8 To 28
-                Return New ColorChangedImage(img).GetImage(item)
-        End Select
+        Try
+            Select Case effect
+                Case 1
+                    Return New ImageEffects(img).getGrayedImage
+                Case 2
+                    Return New ImageEffects(img).getNegativeImage
+                Case 3
+                    Return New ImageEffects(img).getNegativeGrayedImage
+                Case 4
+                    Return New ImageEffects(img).getSepiaImage
+                Case 5
+                    Return New ImageEffects(img).getRedImage
+                Case 6
+                    Return New ImageEffects(img).getGreenImage
+                Case 7
+                    Return New ImageEffects(img).getBlueImage
+                ' These items pass their own text, such as "RBG", to GetImage.
+                Case 8 To 28
+                    Return New ColorChangedImage(img).GetImage(item)
+            End Select
+        Finally
+            ' An effect returns a new bitmap, so the loaded frame is released.
+            If effect >= 1 AndAlso effect <= 28 Then img.Dispose()
+        End Try
         Return img
     End Function
 
@@ -115,7 +122,9 @@ Public Class Effects
         My.Computer.FileSystem.CreateDirectory(folder)
         My.Computer.FileSystem.WriteAllText(outpath, folder, False)
         For i As Integer = 0 To frames
-            GetEffectImage(i, e.Argument(0), e.Argument(1)).Save(My.Computer.FileSystem.CombinePath(folder, i & ".jpg"), Imaging.ImageFormat.Jpeg)
+            Using frame As Bitmap = GetEffectImage(i, e.Argument(0), e.Argument(1))
+                frame.Save(My.Computer.FileSystem.CombinePath(folder, i & ".jpg"), Imaging.ImageFormat.Jpeg)
+            End Using
             BackgroundWorker1.ReportProgress(i)
         Next
     End Sub

@@ -48,8 +48,10 @@ Public Class ImageEffects
                                newBitmap.Height,
                                GraphicsUnit.Pixel, imgAttrib)
         Finally
-            ' This sits in Finally so the Graphics is released even if DrawImage throws.
+            ' This sits in Finally so the Graphics and the attributes are released even if DrawImage
+            ' throws.
             If gpr IsNot Nothing Then DirectCast(gpr, IDisposable).Dispose()
+            imgAttrib.Dispose()
         End Try
         
         Return newBitmap
@@ -128,6 +130,7 @@ Public Class ImageEffects
                                 GraphicsUnit.Pixel, imgAttrib)
         Finally
             If gpr IsNot Nothing Then DirectCast(gpr, IDisposable).Dispose()
+            imgAttrib.Dispose()
         End Try
 
         Return newBitmap
@@ -199,7 +202,9 @@ Public Class ImageEffects
         Get
             ' The gray weights sum to 1, so graying a negative gives the same result as negating a
             ' gray image.
-            Return Gray(Neg(bit))
+            Using negative As Bitmap = Neg(bit)
+                Return Gray(negative)
+            End Using
         End Get
     End Property
 

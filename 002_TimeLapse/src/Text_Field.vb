@@ -12,6 +12,12 @@ Public Class Text_Field
         Return File.Exists("portable")
     End Function
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        ' A frame count that is not a whole number stops the click before anything is written.
+        Dim frames As Integer
+        If Not Integer.TryParse(TextBox2.Text, frames) Then
+            MsgBox("The frame count must be a whole number.")
+            Exit Sub
+        End If
         Dim col1 = PictureBox1.BackColor
         Dim col2 = PictureBox2.BackColor
 
@@ -20,10 +26,14 @@ Public Class Text_Field
         Dim g As Graphics
         g = Graphics.FromImage(image1)
 
-        g.FillRectangle(New SolidBrush(col1), New Rectangle(0, 0, 1920, 1080))
+        Using brush As New SolidBrush(col1)
+            g.FillRectangle(brush, New Rectangle(0, 0, 1920, 1080))
+        End Using
 
         Dim str = TextBox1.Text
-        g.DrawString(str, Me.font1, New SolidBrush(col2), New PointF(0.0F, 0.0F))
+        Using brush As New SolidBrush(col2)
+            g.DrawString(str, Me.font1, brush, New PointF(0.0F, 0.0F))
+        End Using
 
         g.Flush()
         g.Dispose()
@@ -33,17 +43,19 @@ Public Class Text_Field
         ' Built with Path.Combine, since GDI+ on Mono takes backslashes as part of the file name.
         Dim filein As String = Path.Combine(proj, "TextDocs", My.Computer.FileSystem.GetFiles(proj + "\TextDocs").Count().ToString + ".jpg")
         image1.Save(filein, Imaging.ImageFormat.Jpeg)
+        image1.Dispose()
 
         ' The range is inclusive, so the default 70 writes 71 frame references.
-        For i As Integer = 0 To Integer.Parse(TextBox2.Text)
+        For i As Integer = 0 To frames
             Dim final As String
             If getPortable() = False Then
                 ' The count is re-read on each pass, so each new .ref takes the next number.
                 final = proj + "\NewFrames\" + My.Computer.FileSystem.GetFiles(proj + "\NewFrames").Count().ToString + ".ref"
                 My.Computer.FileSystem.WriteAllText(final, filein, True)
             Else
-                Dim filein2 As String = "TextDocs\" + My.Computer.FileSystem.GetName(My.Computer.FileSystem.GetParentPath(filein)) + "\" + My.Computer.FileSystem.GetName(filein)
-                final = "NewFrames\" + My.Computer.FileSystem.GetFiles(proj + "\NewFrames").Count().ToString + ".ref"
+                ' The .ref goes in the project's NewFrames, and holds the image's path within the project.
+                Dim filein2 As String = "TextDocs\" + My.Computer.FileSystem.GetName(filein)
+                final = proj + "\NewFrames\" + My.Computer.FileSystem.GetFiles(proj + "\NewFrames").Count().ToString + ".ref"
                 My.Computer.FileSystem.WriteAllText(final, filein2, True)
             End If
             ' Every .ref path written is kept here for the caller.

@@ -107,7 +107,9 @@ Public Class Timeline
 
         g.Flush()
         g.Dispose()
+        Dim old As Image = picturebox1.BackgroundImage
         picturebox1.BackgroundImage = drwimg
+        If old IsNot Nothing Then old.Dispose()
     End Sub
     'trackbar event: When the user scrolls along the trackbar, raise onTimeChanged with the new 'time'
     Private Sub trackbar1_Scroll(sender As Object, e As System.EventArgs) Handles trackbar1.Scroll

@@ -8,8 +8,9 @@ Public Class getDrive
     Private Sub getDrive_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         For Each item As IO.DriveInfo In My.Computer.FileSystem.Drives()
-            ' CD-ROM and unknown drives are never listed, so they cannot be picked.
-            If Not (item.DriveType = DriveType.CDRom Or item.DriveType = DriveType.Unknown) Then
+            ' CD-ROM and unknown drives are never listed, so they cannot be picked; nor are drives that
+            ' are not ready, such as an empty card reader, whose label and size cannot be read.
+            If item.IsReady AndAlso Not (item.DriveType = DriveType.CDRom Or item.DriveType = DriveType.Unknown) Then
                 Dim lvi As New ListViewItem({item.VolumeLabel, item.ToString, item.TotalSize.ToString, item.DriveType.ToString})
                 ListView1.Items.Add(lvi)
             End If

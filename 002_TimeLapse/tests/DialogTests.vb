@@ -82,5 +82,29 @@ Public Class DialogTests
             Next
             Assert.Equal({0, 1, 2}.Select(Function(i) proj & "\NewFrames\" & i & ".ref"), text.createdfiles)
         End Using
+
+        ' A frame count that is not a whole number writes nothing.
+        Using text As New Text_Field
+            text.proj = proj
+            text.TextBox2.Text = "many"
+            text.Show()
+            CloseNextDialog()
+            text.Button1.PerformClick()
+        End Using
+        Assert.Single(Directory.GetFiles(Path.Combine(proj, "TextDocs")))
+
+        ' In portable mode the .ref holds the image's path within the project.
+        File.WriteAllText("portable", "")
+        Try
+            Using text As New Text_Field
+                text.proj = proj
+                text.TextBox2.Text = "0"
+                text.Show()
+                text.Button1.PerformClick()
+            End Using
+            Assert.Equal("TextDocs\1.jpg", File.ReadAllText(Path.Combine(proj, "NewFrames", "3.ref")))
+        Finally
+            File.Delete("portable")
+        End Try
     End Sub
 End Class

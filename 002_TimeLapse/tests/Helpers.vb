@@ -30,6 +30,20 @@ Module Helpers
         Assert.True(Math.Abs(CInt(expected.R) - actual.R) <= 4 AndAlso Math.Abs(CInt(expected.G) - actual.G) <= 4 AndAlso Math.Abs(CInt(expected.B) - actual.B) <= 4, expected.ToString & " <> " & actual.ToString)
     End Sub
 
+    ''' <summary>
+    ''' Closes the modal dialog, such as a MsgBox, that the next call opens.
+    ''' </summary>
+    Sub CloseNextDialog()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                                       timer.Dispose()
+                                       dialog.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
     Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
     End Function
