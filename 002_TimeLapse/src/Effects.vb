@@ -66,31 +66,29 @@ Public Class Effects
     Function GetEffectImage(ByVal frame As Integer, ByVal effect As Integer, ByVal item As String) As Bitmap
         ' Frame 3 gives "3.jpg".
         Dim img As New Bitmap(My.Computer.FileSystem.CombinePath(projectpath, frame & ".jpg"))
-        Try
-            Select Case effect
-                Case 1
-                    Return New ImageEffects(img).getGrayedImage
-                Case 2
-                    Return New ImageEffects(img).getNegativeImage
-                Case 3
-                    Return New ImageEffects(img).getNegativeGrayedImage
-                Case 4
-                    Return New ImageEffects(img).getSepiaImage
-                Case 5
-                    Return New ImageEffects(img).getRedImage
-                Case 6
-                    Return New ImageEffects(img).getGreenImage
-                Case 7
-                    Return New ImageEffects(img).getBlueImage
-                ' These items pass their own text, such as "RBG", to GetImage.
-                Case 8 To 28
-                    Return New ColorChangedImage(img).GetImage(item)
-            End Select
-        Finally
-            ' An effect returns a new bitmap, so the loaded frame is released.
-            If effect >= 1 AndAlso effect <= 28 Then img.Dispose()
-        End Try
-        Return img
+        Dim effected As Bitmap = img
+        Select Case effect
+            Case 1
+                effected = New ImageEffects(img).getGrayedImage
+            Case 2
+                effected = New ImageEffects(img).getNegativeImage
+            Case 3
+                effected = New ImageEffects(img).getNegativeGrayedImage
+            Case 4
+                effected = New ImageEffects(img).getSepiaImage
+            Case 5
+                effected = New ImageEffects(img).getRedImage
+            Case 6
+                effected = New ImageEffects(img).getGreenImage
+            Case 7
+                effected = New ImageEffects(img).getBlueImage
+            ' These items pass their own text, such as "RBG", to GetImage.
+            Case 8 To 28
+                effected = New ColorChangedImage(img).GetImage(item)
+        End Select
+        ' An effect returns a new bitmap, so the loaded frame is released.
+        If effected IsNot img Then img.Dispose()
+        Return effected
     End Function
 
     Private Sub SaveFileDialog1_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialog1.FileOk
