@@ -2,18 +2,18 @@
 ''' Wraps InputBox in a dialog-like object whose Text, Prompt and Title are set before ShowDialog.
 ''' </summary>
 Public Class InputString
-    Private newPropertyValue As String
-    Private newPropertyValue2 As String
-    Private newPropertyValue3 As String
+    Private textValue As String
+    Private promptValue As String
+    Private titleValue As String
     ''' <summary>
     ''' Gets or sets the default text
     ''' </summary>
     Public Property Text() As String
         Get
-            Text = newPropertyValue
+            Text = textValue
         End Get
         Set(ByVal value As String)
-            newPropertyValue = value
+            textValue = value
         End Set
     End Property
     ''' <summary>
@@ -21,10 +21,10 @@ Public Class InputString
     ''' </summary>
     Public Property Prompt() As String
         Get
-            Prompt = newPropertyValue2
+            Prompt = promptValue
         End Get
         Set(ByVal value As String)
-            newPropertyValue2 = value
+            promptValue = value
         End Set
     End Property
     ''' <summary>
@@ -32,10 +32,10 @@ Public Class InputString
     ''' </summary>
     Public Property Title() As String
         Get
-            Title = newPropertyValue3
+            Title = titleValue
         End Get
         Set(ByVal value As String)
-            newPropertyValue3 = value
+            titleValue = value
         End Set
     End Property
 
@@ -45,11 +45,11 @@ Public Class InputString
     Public Function ShowDialog() As System.Windows.Forms.DialogResult
         ' The arguments are prompt, title and default text, and -1 for both positions centres the
         ' box.
-        Dim ans As String = InputBox(newPropertyValue2, newPropertyValue3, newPropertyValue, -1, -1)
+        Dim ans As String = InputBox(promptValue, titleValue, textValue, -1, -1)
         ' InputBox gives an empty string on Cancel, so an empty entry also counts as Cancel and
         ' Text keeps its old value.
         If ans <> "" Then
-            newPropertyValue = ans
+            textValue = ans
             ' Text is already updated when StringOk runs, so handlers reading Text see the new
             ' value.
             RaiseEvent StringOk(ans)

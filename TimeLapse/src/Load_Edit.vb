@@ -2,17 +2,17 @@ Imports System.IO
 Public Class Load_Edit
     Public FILENAME As String = ""
 
-    Private Sub Load_Project_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Load_Edit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Each file in Timelapse_Edits beside the executable pairs with a folder of the same name
         ' minus extension. For example, "Timelapse_Edits\beach.tl8ep" pairs with
         ' "Timelapse_Edits\beach".
         For Each file As String In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.CombinePath(My.Application.Info.DirectoryPath, "Timelapse_Edits"))
-            Dim ff = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.GetParentPath(file), IO.Path.GetFileNameWithoutExtension(file))
+            Dim folder = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.GetParentPath(file), IO.Path.GetFileNameWithoutExtension(file))
             Dim projectitem As New ListItem
             projectitem.filename = file
             ' The frame count is the number of files in that folder.
-            projectitem.frames = My.Computer.FileSystem.GetFiles(ff).Count
-            projectitem.pathtoproject = ff
+            projectitem.frames = My.Computer.FileSystem.GetFiles(folder).Count
+            projectitem.pathtoproject = folder
             Dim lvi As New ListViewItem(New String() {Path.GetFileNameWithoutExtension(projectitem.filename), projectitem.frames, projectitem.pathtoproject, Nothing}, 0)
             ListView1.Items.Add(lvi)
         Next

@@ -6,12 +6,12 @@ Public Class Load_Project
         ' name minus extension. For example, "Timelapse_Projects\park.tl6" pairs with
         ' "Timelapse_Projects\park".
         For Each file As String In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.CombinePath(My.Application.Info.DirectoryPath, "Timelapse_Projects"))
-            Dim ff = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.GetParentPath(file), IO.Path.GetFileNameWithoutExtension(file))
+            Dim folder = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.GetParentPath(file), IO.Path.GetFileNameWithoutExtension(file))
             Dim projectitem As New ListItem
             projectitem.filename = file
             ' The frame count is the number of files in that folder.
-            projectitem.frames = My.Computer.FileSystem.GetFiles(ff).Count
-            projectitem.pathtoproject = ff
+            projectitem.frames = My.Computer.FileSystem.GetFiles(folder).Count
+            projectitem.pathtoproject = folder
             Dim lvi As New ListViewItem(New String() {Path.GetFileNameWithoutExtension(projectitem.filename), projectitem.frames, projectitem.pathtoproject, Nothing}, 0)
             ListView1.Items.Add(lvi)
         Next
