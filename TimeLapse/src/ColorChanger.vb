@@ -22,21 +22,17 @@ Public Class ColorChanger
     ''' gives (10, 30, 20).
     ''' </summary>
     Function ToRBG() As Color
-        Dim bc As Color = Color.FromArgb(A, R, B, G)
-        Return bc
+        Return Color.FromArgb(A, R, B, G)
     End Function
 
     Function ToGBR() As Color
-        Dim bc As Color = Color.FromArgb(A, G, B, R)
-        Return bc
+        Return Color.FromArgb(A, G, B, R)
     End Function
     Function ToGRB() As Color
-        Dim bc As Color = Color.FromArgb(A, G, R, B)
-        Return bc
+        Return Color.FromArgb(A, G, R, B)
     End Function
     Function ToBGR() As Color
-        Dim bc As Color = Color.FromArgb(A, B, G, R)
-        Return bc
+        Return Color.FromArgb(A, B, G, R)
 
     End Function
     ''' <summary>
@@ -44,75 +40,59 @@ Public Class ColorChanger
     ''' gives (10, 10, 30).
     ''' </summary>
     Function ToRRB() As Color
-        Dim bc As Color = Color.FromArgb(A, R, R, B)
-        Return bc
+        Return Color.FromArgb(A, R, R, B)
     End Function
     Function ToRRG() As Color
-        Dim bc As Color = Color.FromArgb(A, R, R, G)
-        Return bc
+        Return Color.FromArgb(A, R, R, G)
     End Function
     Function ToGGB() As Color
-        Dim bc As Color = Color.FromArgb(A, G, G, B)
-        Return bc
+        Return Color.FromArgb(A, G, G, B)
     End Function
     Function ToGGR() As Color
-        Dim bc As Color = Color.FromArgb(A, G, G, R)
-        Return bc
+        Return Color.FromArgb(A, G, G, R)
     End Function
     Function ToBBR() As Color
-        Dim bc As Color = Color.FromArgb(A, B, B, R)
-        Return bc
+        Return Color.FromArgb(A, B, B, R)
     End Function
     Function ToBBG() As Color
-        Dim bc As Color = Color.FromArgb(A, B, B, G)
-        Return bc
+        Return Color.FromArgb(A, B, B, G)
     End Function
 
 
     Function ToRBR() As Color
-        Dim bc As Color = Color.FromArgb(A, R, B, R)
-        Return bc
+        Return Color.FromArgb(A, R, B, R)
 
     End Function
     
     Function ToRGR() As Color
-        Dim bc As Color = Color.FromArgb(A, R, G, R)
-        Return bc
+        Return Color.FromArgb(A, R, G, R)
     End Function
     Function ToGRG() As Color
-        Dim bc As Color = Color.FromArgb(A, G, R, G)
-        Return bc
+        Return Color.FromArgb(A, G, R, G)
     End Function
     Function ToGBG() As Color
-        Dim bc As Color = Color.FromArgb(A, G, B, G)
-        Return bc
+        Return Color.FromArgb(A, G, B, G)
 
     End Function
 
     Function ToRGG() As Color
-        Dim bc As Color = Color.FromArgb(A, R, G, G)
-        Return bc
+        Return Color.FromArgb(A, R, G, G)
     End Function
     Function ToRBB() As Color
-        Dim bc As Color = Color.FromArgb(A, R, B, B)
-        Return bc
+        Return Color.FromArgb(A, R, B, B)
     End Function
     Function ToGRR() As Color
-        Dim bc As Color = Color.FromArgb(A, G, R, R)
-        Return bc
+        Return Color.FromArgb(A, G, R, R)
     End Function
     Function ToGBB() As Color
-        Dim bc As Color = Color.FromArgb(A, G, B, B)
-        Return bc
+        Return Color.FromArgb(A, G, B, B)
     End Function
     Function ToBRR() As Color
-        Dim bc As Color = Color.FromArgb(A, B, R, R)
-        Return bc
+        Return Color.FromArgb(A, B, R, R)
 
     End Function
     Function ToBGG() As Color
-        Dim bc As Color = Color.FromArgb(A, B, G, G)
-        Return bc
+        Return Color.FromArgb(A, B, G, G)
 
     End Function
 

@@ -50,7 +50,7 @@ Public Class ImageEffects
         Finally
             ' This sits in Finally so the Graphics and the attributes are released even if DrawImage
             ' throws.
-            If gpr IsNot Nothing Then DirectCast(gpr, IDisposable).Dispose()
+            If gpr IsNot Nothing Then gpr.Dispose()
             imgAttrib.Dispose()
         End Try
         
@@ -129,7 +129,7 @@ Public Class ImageEffects
                                 newBitmap.Height,
                                 GraphicsUnit.Pixel, imgAttrib)
         Finally
-            If gpr IsNot Nothing Then DirectCast(gpr, IDisposable).Dispose()
+            If gpr IsNot Nothing Then gpr.Dispose()
             imgAttrib.Dispose()
         End Try
 
@@ -160,7 +160,7 @@ Public Class ImageEffects
             For i = 0 To bm.Height - 1
                 For j = 0 To bm.Width - 1
                     ' Alpha is copied so transparency survives. Green and blue are zeroed.
-                    bm.SetPixel(j, i, Color.FromArgb(CInt(bit.GetPixel(j, i).A), CInt(bit.GetPixel(j, i).R), 0, 0))
+                    bm.SetPixel(j, i, Color.FromArgb(bit.GetPixel(j, i).A, bit.GetPixel(j, i).R, 0, 0))
                 Next
             Next
             Return bm
@@ -175,7 +175,7 @@ Public Class ImageEffects
             Dim i, j As Integer
             For i = 0 To bm.Height - 1
                 For j = 0 To bm.Width - 1
-                    bm.SetPixel(j, i, Color.FromArgb(CInt(bit.GetPixel(j, i).A), 0, CInt(bit.GetPixel(j, i).G), 0))
+                    bm.SetPixel(j, i, Color.FromArgb(bit.GetPixel(j, i).A, 0, bit.GetPixel(j, i).G, 0))
                 Next
             Next
             Return bm
@@ -190,7 +190,7 @@ Public Class ImageEffects
             Dim i, j As Integer
             For i = 0 To bm.Height - 1
                 For j = 0 To bm.Width - 1
-                    bm.SetPixel(j, i, Color.FromArgb(CInt(bit.GetPixel(j, i).A), 0, 0, CInt(bit.GetPixel(j, i).B)))
+                    bm.SetPixel(j, i, Color.FromArgb(bit.GetPixel(j, i).A, 0, 0, bit.GetPixel(j, i).B))
                 Next
             Next
             Return bm
