@@ -21,8 +21,7 @@ Public Class Load_Edit
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         If ListView1.SelectedItems.Count > 0 Then
             ' The chosen path is the folder path plus ".tl8ep".
-            Dim Afilename As String = ListView1.SelectedItems(0).SubItems(2).Text + ".tl8ep"
-            FILENAME = Afilename
+            FILENAME = ListView1.SelectedItems(0).SubItems(2).Text + ".tl8ep"
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If

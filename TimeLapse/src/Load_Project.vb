@@ -16,12 +16,10 @@ Public Class Load_Project
             ListView1.Items.Add(lvi)
         Next
     End Sub
-    'ListView1.DoubleClick
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         If ListView1.SelectedItems.Count > 0 Then
             ' The chosen path is the folder path plus ".tl6", unlike ".tl8ep" for edits.
-            Dim Afilename As String = ListView1.SelectedItems(0).SubItems(2).Text + ".tl6"
-            FILENAME = Afilename
+            FILENAME = ListView1.SelectedItems(0).SubItems(2).Text + ".tl6"
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If

@@ -1,7 +1,6 @@
 Public Class ShowPartofArray
     Private harray As List(Of String)
     Private counts As Integer
-    Private int As Integer
 
     Sub New(ByVal array As List(Of String), count As Integer)
         harray = array
@@ -9,7 +8,6 @@ Public Class ShowPartofArray
     End Sub
     Public Function Getsmallarray(index As Long) As List(Of String)
         Dim ar As New List(Of String)
-        ar.Clear()
         ' The bound is inclusive, so up to count+1 items come back: index 4, count 2 gives items
         ' 4, 5 and 6; indices past the end are skipped.
         For i As Long = index To index + counts

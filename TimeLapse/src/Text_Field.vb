@@ -30,9 +30,8 @@ Public Class Text_Field
             g.FillRectangle(brush, New Rectangle(0, 0, 1920, 1080))
         End Using
 
-        Dim str = TextBox1.Text
         Using brush As New SolidBrush(col2)
-            g.DrawString(str, Me.font1, brush, New PointF(0.0F, 0.0F))
+            g.DrawString(TextBox1.Text, Me.font1, brush, New PointF(0.0F, 0.0F))
         End Using
 
         g.Flush()
